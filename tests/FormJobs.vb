@@ -116,22 +116,15 @@ Public Class FormJobs
         Assert.Equal({"FF 01 02 00 00 00 03", StopFrame, "FF 01 01 00 00 00 02", StopFrame}, camera.Take(4))
     End Sub
 
-    <Fact> Public Sub GoButtonsRecallTheirOwnPreset()
+    <Fact> Public Sub PresetButtonsGoToAndSetTheirOwnPreset()
         Dim expected As New List(Of String)
         For preset As Integer = 1 To 6
             Click("Button_GoP" & preset)
-            expected.AddRange({String.Format("FF 01 00 07 00 {0:X2} {1:X2}", preset, 8 + preset), StopFrame})
-        Next
-        Assert.Equal(expected, camera.Take(12))
-    End Sub
-
-    <Fact> Public Sub SetButtonsStoreTheirOwnPreset()
-        Dim expected As New List(Of String)
-        For preset As Integer = 1 To 6
             Click("Button_SetP" & preset)
-            expected.AddRange({String.Format("FF 01 00 03 00 {0:X2} {1:X2}", preset, 4 + preset), StopFrame})
+            expected.AddRange({String.Format("FF 01 00 07 00 {0:X2} {1:X2}", preset, 8 + preset), StopFrame,
+                               String.Format("FF 01 00 03 00 {0:X2} {1:X2}", preset, 4 + preset), StopFrame})
         Next
-        Assert.Equal(expected, camera.Take(12))
+        Assert.Equal(expected, camera.Take(24))
     End Sub
 
     <Fact> Public Sub OsdModeOpensTheMenuAndDropsTheHold()
