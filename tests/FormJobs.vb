@@ -88,20 +88,16 @@ Public Class FormJobs
         Assert.Empty(camera.Take(0))
     End Sub
 
-    <Fact> Public Sub PanCarriesTheSpeedInByte5AndStopsAfterHalfASecond()
-        Assert.InRange(Click("Button_LEFT"), 450, 2000)
-        Assert.Equal({"FF 01 00 04 20 00 25", StopFrame}, camera.Take(2))
-        CType(form.Controls("TrackBar_Speed"), TrackBar).Value = 63
-        Assert.InRange(Click("Button_RIGHT"), 450, 2000)
-        Assert.Equal({"FF 01 00 02 3F 00 42", StopFrame}, camera.Take(2))
-    End Sub
-
-    <Fact> Public Sub TiltCarriesTheSpeedInByte6AndStopsAfterHalfASecond()
-        Assert.InRange(Click("Button_UP"), 450, 2000)
-        Assert.Equal({"FF 01 00 08 00 20 29", StopFrame}, camera.Take(2))
-        CType(form.Controls("TrackBar_Speed"), TrackBar).Value = 63
-        Assert.InRange(Click("Button_DOWN"), 450, 2000)
-        Assert.Equal({"FF 01 00 10 00 3F 50", StopFrame}, camera.Take(2))
+    <Fact> Public Sub PanAndTiltCarryTheTrackBarSpeedAndStopAfterHalfASecond()
+        ' Pan carries the speed in byte 5, tilt in byte 6.
+        For Each arrow As String() In {New String() {"Button_LEFT", "32", "FF 01 00 04 20 00 25"},
+                                       New String() {"Button_RIGHT", "63", "FF 01 00 02 3F 00 42"},
+                                       New String() {"Button_UP", "32", "FF 01 00 08 00 20 29"},
+                                       New String() {"Button_DOWN", "63", "FF 01 00 10 00 3F 50"}}
+            CType(form.Controls("TrackBar_Speed"), TrackBar).Value = CInt(arrow(1))
+            Assert.InRange(Click(arrow(0)), 450, 2000)
+            Assert.Equal({arrow(2), StopFrame}, camera.Take(2))
+        Next
     End Sub
 
     <Fact> Public Sub ZoomIsSentWhileHeldThenStopped()
