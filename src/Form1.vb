@@ -479,9 +479,9 @@ Public Class Form1
 
         CamVersion = ""
 
-        If AllChar <> "" Then
+        If Len(AllChar) > 1 Then
             ' The expected reply has the address as its second character and the version text from
-            ' the third character on.
+            ' the third character on. A shorter reply leaves the title as it is.
             a = CStr(Asc(Mid$(AllChar, 2, 1)))   ' camera address
             b = Mid$(AllChar, 3)           ' version
 

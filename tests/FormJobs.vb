@@ -76,6 +76,13 @@ Public Class FormJobs
             Assert.Equal({"FF 01 00 45 00 00 46", StopFrame}, other.Take(2))
             Assert.Empty(camera.Take(0))
             Assert.EndsWith("Camera Addr: 2  V2.0", form.Text)
+            ' A camera that answers with FF alone.
+            Using oneByte As New CameraRun(12, 0, "V0")
+                form.Controls("TextBox_ComPort").Text = "12"
+                Click("Button_ResetCOMport")
+                Assert.Equal({"FF 01 00 45 00 00 46", StopFrame}, oneByte.Take(2))
+                Assert.Equal(Color.Lime, button.BackColor)
+            End Using
         End Using
     End Sub
 

@@ -1,7 +1,8 @@
 ' Stand-in camera: a plain replacement for a Pelco-D camera on a serial line. It makes a
 ' pseudo-terminal, links its slave end as COM<port> in the folder it runs in, prints each 7-byte
 ' frame it reads in hex and answers the address and version query (byte 4 = 45h).
-' Usage: mono Camera.exe <port number> <address> <version text>
+' Usage: mono Camera.exe <port number> <address> <version text>; a camera at address 0 answers the
+' query with FF alone.
 Module Camera
 
     Private Const O_RDWR As Integer = 2, O_NOCTTY As Integer = &H100
@@ -74,8 +75,11 @@ Module Camera
         Console.WriteLine(BitConverter.ToString(frame).Replace("-", " ") &
                           If((sum And 255) = frame(6), "", "  checksum wrong, expected " & (sum And 255).ToString("X2")))
         If frame(3) = &H45 Then
-            Dim reply As New List(Of Byte) From {&HFF, address}
-            reply.AddRange(Text.Encoding.ASCII.GetBytes(version))
+            Dim reply As New List(Of Byte) From {&HFF}
+            If address <> 0 Then
+                reply.Add(address)
+                reply.AddRange(Text.Encoding.ASCII.GetBytes(version))
+            End If
             write(master, reply.ToArray(), New IntPtr(reply.Count))
         End If
     End Sub
