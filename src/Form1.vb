@@ -580,8 +580,7 @@ Public Class Form1
             Dim LineLength As Integer = CInt(w / 2 - 4)
 
             ' With w = 500, LineLength is 246. Speed is Int(Radius / 246 * 63), so a radius of 123
-            ' gives 31. Speed has no cap, so a cursor 300 pixels out gives 76. The drawn line
-            ' stops at 246 pixels, but the speed keeps growing.
+            ' gives 31. Like the drawn line, which stops at 246 pixels, speed stops at 63.
             If Radius >= LineLength Then
                 lx = CInt((w / 2) - (Cos(Angle) * LineLength))
                 ly = CInt((h / 2) - (Sin(Angle) * LineLength))
@@ -598,7 +597,7 @@ Public Class Form1
             '     0 = slowest speed
             ' 63 = highest speed
 
-            Dim Speed As Integer = CInt(Int(Radius / LineLength * 63))
+            Dim Speed As Integer = Min(63, CInt(Int(Radius / LineLength * 63)))
 
             ' create line from centre of oval to new end point of mouse
 
