@@ -690,8 +690,9 @@ Public Class Form1
 
         Loop While Control.MouseButtons <> MouseButtons.None
 
-        'This disposes the Line Shape.
+        'This disposes the Line Shape and its container.
         oneLine.Dispose()
+        container.Dispose()
 
         ' Sent once after the button is released, so the camera stops when the drag ends.
         SendStop()
