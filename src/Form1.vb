@@ -150,10 +150,10 @@ Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Runs on MouseDown, not Click. It resends zoom every 100 ms while any mouse button is down.
-    ''' DoEvents keeps the form painting during the loop.
+    ''' Resends zoom every 100 ms while any mouse button is down. DoEvents keeps the form painting
+    ''' during the loop.
     ''' </summary>
-    Private Sub Button_ZoomIN_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_ZoomIN.MouseDown
+    Private Sub Button_ZoomIN_MouseDown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_ZoomIN.MouseDown
         '   SEND    start camera zoom IN
 
         ''  hex "Send “FF 01 00 20 00 00 ck”, that is the sum of all command bytes except the first byte (FF), and the last one is check sum. This command initiates a camera zoom-in action. "
@@ -171,7 +171,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub Button_ZoomOUT_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_ZoomOUT.MouseDown
+    Private Sub Button_ZoomOUT_MouseDown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_ZoomOUT.MouseDown
         '   SEND    start camera zoom OUT
         '' "Send “FF 01 00 40 00 00 ck”, that is the sum of all command bytes except the first byte (FF), and the last one is check sum. This command initiates a camera zoom-out action."
 
@@ -412,7 +412,7 @@ Public Class Form1
     End Sub
 
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_ResetCOMport.Click
+    Private Sub Button_ResetCOMport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_ResetCOMport.Click
         ResetCOMport()
     End Sub
 
@@ -699,7 +699,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub Button_GoPattern1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_GoPattern1.Click
+    Private Sub Button_GoPattern1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_GoPattern1.Click
         Command(3) = 0
         Command(4) = &H23
         Command(5) = 0
