@@ -417,7 +417,7 @@ Public Class Form1
     End Sub
 
     Public Sub ResetCOMport()
-        Dim a, b, AllChar, CamVersion As String
+        Dim CamAddress, CamVersion, AllChar, BuildVersion As String
 
         '  set window title
         Try
@@ -477,21 +477,21 @@ Public Class Form1
         Thread.Sleep(500)
         AllChar = SerialPort1.ReadExisting         ' string - should be bytes
 
-        CamVersion = ""
+        BuildVersion = ""
 
         If Len(AllChar) > 1 Then
             ' The expected reply has the address as its second character and the version text from
             ' the third character on. A shorter reply leaves the title as it is.
-            a = CStr(Asc(Mid$(AllChar, 2, 1)))   ' camera address
-            b = Mid$(AllChar, 3)           ' version
+            CamAddress = CStr(Asc(Mid$(AllChar, 2, 1)))   ' camera address
+            CamVersion = Mid$(AllChar, 3)           ' version
 
             '  get version number and revert back to 0.1.0.1
             Try
-                CamVersion = My.Application.Deployment.CurrentVersion.ToString
+                BuildVersion = My.Application.Deployment.CurrentVersion.ToString
             Catch rt As Exception
-                CamVersion = "0.1.0.1"
+                BuildVersion = "0.1.0.1"
             End Try
-            Me.Text = "Pelco-D Controller    Build: " & CamVersion & "    Camera Addr: " & a & "  " & b
+            Me.Text = "Pelco-D Controller    Build: " & BuildVersion & "    Camera Addr: " & CamAddress & "  " & CamVersion
             System.Windows.Forms.Application.DoEvents()
         End If
 
@@ -502,13 +502,13 @@ Public Class Form1
     End Sub
 
     Private Sub TextBox_CamNumber_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox_CamNumber.TextChanged
-        Dim b As Double
+        Dim CamAddress As Double
         ' Val gives 0 for empty or non-numeric text, so clearing the box already shows the
         ' warning. This only warns; SendCommand still uses whatever text is there.
-        b = Val(TextBox_CamNumber.Text)
-        If b < 1 Then
+        CamAddress = Val(TextBox_CamNumber.Text)
+        If CamAddress < 1 Then
             MsgBox("Camera address should be between 1 to 128")
-        ElseIf b > 128 Then
+        ElseIf CamAddress > 128 Then
             MsgBox("Camera address should be between 1 to 128")
         End If
 
