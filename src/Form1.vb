@@ -540,8 +540,8 @@ Public Class Form1
 
         ' get size and location of oval
 
-        X1 = CInt(OvalShape_Coords.Location.X)    ' shape location
-        Y1 = CInt(OvalShape_Coords.Location.Y)   ' shape location
+        X1 = OvalShape_Coords.Location.X    ' shape location
+        Y1 = OvalShape_Coords.Location.Y   ' shape location
         w = OvalShape_Coords.Size.Width
         h = OvalShape_Coords.Size.Height
         ' get centre
@@ -556,8 +556,8 @@ Public Class Form1
         Do
             ' get mouse position relative to the oval
             MousePosition1 = OvalShape_Coords.PointToClient(System.Windows.Forms.Cursor.Position)
-            X2 = CInt(MousePosition1.X)
-            Y2 = CInt(MousePosition1.Y)
+            X2 = MousePosition1.X
+            Y2 = MousePosition1.Y
 
             LinePointY = CInt(Y2 - (h / 2))
             LinePointX = CInt(X2 - (w / 2))
@@ -616,8 +616,8 @@ Public Class Form1
             Do
                 '   get mouse location and 'translate' to oval shape location on form
                 MousePosition2 = OvalShape_Coords.PointToClient(System.Windows.Forms.Cursor.Position)
-                X2 = CInt(MousePosition2.X)
-                Y2 = CInt(MousePosition2.Y)
+                X2 = MousePosition2.X
+                Y2 = MousePosition2.Y
 
                 System.Windows.Forms.Application.DoEvents()
                 Thread.Sleep(100)               ' automatic repeat speed
